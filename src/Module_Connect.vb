@@ -1,0 +1,25 @@
+Imports System.IO
+Imports System.Data.SqlClient
+
+Module Module_Connect
+
+    Public SQLRead As System.Data.SqlClient.SqlDataReader
+
+    Public ServerPath As String
+    Public TipoUsuario As Integer
+    Public NivelUsuario As Integer
+    ''' <summary>
+    ''' The path is relative to the working directory. Only its first line becomes the connection
+    ''' string.
+    ''' </summary>
+    Public ConnectFile As New System.IO.StreamReader(".\connect.ini")
+    Public ConnectionString As String = ConnectFile.ReadLine
+
+    ''' <summary>
+    ''' One connection shared by every screen.
+    ''' </summary>
+    Public ConnSQL As New System.Data.SqlClient.SqlConnection(ConnectionString)
+    Public SQLAdap As New System.Data.SqlClient.SqlDataAdapter
+    Public SQLCmd As New System.Data.SqlClient.SqlCommand
+
+End Module
