@@ -58,6 +58,11 @@ Public Class MDIParent1
 
     End Sub
     Private Sub CheckUserType()
+        ' Levels 0 and 1 are administrators; level 2 does not see users, kiosks or surveys.
+        Dim Admin As Boolean = NivelUsuario = 0 Or NivelUsuario = 1
+        TS_Usuarios.Visible = Admin
+        TS_Kioscos.Visible = Admin
+        TS_Encuentas.Visible = Admin
     End Sub
 
     Private Sub UsuariosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TS_Usuarios.Click

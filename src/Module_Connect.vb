@@ -5,15 +5,15 @@ Module Module_Connect
 
     Public SQLRead As System.Data.SqlClient.SqlDataReader
 
-    Public ServerPath As String
     Public TipoUsuario As Integer
     Public NivelUsuario As Integer
     ''' <summary>
-    ''' The path is relative to the working directory. Only its first line becomes the connection
-    ''' string.
+    ''' The path is relative to the working directory. Its first line becomes the connection string
+    ''' and its second ServerPath, the folder that receives the photos.
     ''' </summary>
     Public ConnectFile As New System.IO.StreamReader(".\connect.ini")
     Public ConnectionString As String = ConnectFile.ReadLine
+    Public ServerPath As String = ConnectFile.ReadLine
 
     ''' <summary>
     ''' One connection shared by every screen.
