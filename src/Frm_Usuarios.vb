@@ -10,8 +10,9 @@ Public Class Frm_Usuarios
         Actual()
     End Sub
     Private Sub Actual()
-        DataGridView1.DataSource = BS1
+        ' Bound after display1 gives BS1 its table: Mono's grid makes its columns only when bound.
         display1()
+        DataGridView1.DataSource = BS1
 
         UNew = 0
         BT_Crear.Enabled = False
