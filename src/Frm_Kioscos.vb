@@ -10,9 +10,10 @@ Public Class Frm_Kioscos
     Private Sub Frm_Kioscos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         sucursales()
-        ' Bound once here; each display1 call swaps BS1's data source, and the grid follows it.
-        DataGridView1.DataSource = BS1
+        ' Bound once here, after the first display1: Mono's grid makes its columns only when bound.
+        ' Each later display1 call swaps BS1's data source, and the grid follows it.
         display1()
+        DataGridView1.DataSource = BS1
 
     End Sub
 
