@@ -303,10 +303,10 @@ Public Class Frm_Encuesta
     ''' </summary>
     Private Sub DefualtValues()
 
-        ' Rebinding and display1 reload the grid so it shows the insert, update or delete just
-        ' made.
-        Me.DataGridView1.DataSource = BS1
+        ' display1 and rebinding reload the grid so it shows the insert, update or delete just
+        ' made. The bind comes after the fill: Mono's grid makes its columns only when bound.
         Call display1()
+        Me.DataGridView1.DataSource = BS1
 
         TBQuestion.Text = ""
         TBButton1.Text = "Muy satisfactoria"
