@@ -79,7 +79,7 @@ Public MustInherit Class Screens
     End Function
 
     ''' <summary>
-    ''' Runs action and answers every message box it shows with answer; returns their texts.
+    ''' Runs action and answers every dialog it shows with answer; returns the message boxes' texts.
     ''' </summary>
     Protected Function Answering(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
         Dim texts As New List(Of String)
@@ -87,8 +87,9 @@ Public MustInherit Class Screens
         AddHandler timer.Tick,
             Sub()
                 For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If box.GetType().Name = "MessageBoxForm" AndAlso box.Visible Then
-                        texts.Add(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+                    If box.Modal AndAlso box.Visible Then
+                        Dim text As FieldInfo = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                        If text IsNot Nothing Then texts.Add(CStr(text.GetValue(box)))
                         box.DialogResult = answer
                     End If
                 Next
