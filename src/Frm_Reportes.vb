@@ -185,6 +185,15 @@ Public Class Frm_Reportes
         DefaultValues()
     End Sub
 
+    ''' <summary>
+    ''' Fills the grid with the survey questions. The bind follows display1, as on the other screens:
+    ''' Mono's grid makes its columns only when bound.
+    ''' </summary>
+    Private Sub BtGenerar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtGenerar.Click
+        display1()
+        DataGridView1.DataSource = BS1
+    End Sub
+
     Private Sub CBAllQuest_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBAllQuest.CheckedChanged
         If CBAllQuest.Checked Then
             LblQuest.Text = ""
