@@ -5,10 +5,6 @@ Public Class EncuestaTests
         Query("Insert into Kioscos (KioscoID, Descrip, StoreID) values ('E-1', 'Centro uno', 1), ('E-2', 'Este uno', 4)")
     End Sub
 
-    Public Sub New(ByVal db As Database)
-        MyBase.New(db)
-    End Sub
-
     Private Function Open() As Verificadores.Frm_Encuesta
         Login("admin", "admin").TS_Encuentas.PerformClick()
         Return Forms.Frm_Encuesta

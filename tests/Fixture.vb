@@ -57,12 +57,6 @@ End Class
 Public MustInherit Class Screens
     Implements IDisposable
 
-    Protected ReadOnly Db As Database
-
-    Protected Sub New(ByVal db As Database)
-        Me.Db = db
-    End Sub
-
     Friend ReadOnly Property Forms As Verificadores.My.MyProject.MyForms
         Get
             Return Verificadores.My.MyProject.Forms

@@ -3,8 +3,10 @@ Imports System.IO
 Public Class FotosTests
     Inherits Screens
 
+    Private ReadOnly Db As Database
+
     Public Sub New(ByVal db As Database)
-        MyBase.New(db)
+        Me.Db = db
     End Sub
 
     Private Function Open() As Verificadores.Frm_Fotos

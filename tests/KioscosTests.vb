@@ -1,10 +1,6 @@
 Public Class KioscosTests
     Inherits Screens
 
-    Public Sub New(ByVal db As Database)
-        MyBase.New(db)
-    End Sub
-
     Private Function Open() As Verificadores.Frm_Kioscos
         Login("admin", "admin").TS_Kioscos.PerformClick()
         Return Forms.Frm_Kioscos

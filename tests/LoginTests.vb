@@ -1,10 +1,6 @@
 Public Class LoginTests
     Inherits Screens
 
-    Public Sub New(ByVal db As Database)
-        MyBase.New(db)
-    End Sub
-
     Private Sub AddUser(ByVal user As String, ByVal level As Integer)
         Query("Insert into Usuarios (UserName, Nombre, Pass, Tipo, Nivel) values (@p0, @p0, 'clave', 0, @p1)", user, level)
     End Sub

@@ -1,10 +1,6 @@
 Public Class ReportesTests
     Inherits Screens
 
-    Public Sub New(ByVal db As Database)
-        MyBase.New(db)
-    End Sub
-
     Private Function Open() As Verificadores.Frm_Reportes
         Login("admin", "admin").TS_RepEnc.PerformClick()
         Return Forms.Frm_Reportes

@@ -1,10 +1,6 @@
 Public Class UsuariosTests
     Inherits Screens
 
-    Public Sub New(ByVal db As Database)
-        MyBase.New(db)
-    End Sub
-
     Private Function Open() As Verificadores.Frm_Usuarios
         Login("admin", "admin").TS_Usuarios.PerformClick()
         Return Forms.Frm_Usuarios
