@@ -31,11 +31,6 @@ Public Class EncuestaTests
         screen.CMBKiosco.SelectedIndex = 1
     End Sub
 
-    Private Shared Sub ClickRow(ByVal screen As Verificadores.Frm_Encuesta, ByVal question As String)
-        Dim row As DataGridViewRow = screen.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = question)
-        Raise(screen.DataGridView1, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(1, row.Index, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
-    End Sub
-
     <Fact>
     Public Sub QuestionForAllShowsFirstInGrid()
         Dim screen As Verificadores.Frm_Encuesta = Open()
@@ -76,7 +71,7 @@ Public Class EncuestaTests
         ForOneKiosk(screen)
         Add(screen, "¿Volvería?")
 
-        ClickRow(screen, "¿Volvería?")
+        ClickRow(screen.DataGridView1, "¿Volvería?")
         Assert.Equal("¿Volvería?", screen.TBQuestion.Text)
         Assert.False(screen.CBAllStores.Checked Or screen.CBAllKiosco.Checked)
         Assert.Equal({"1 - CENTRO", "E-1 - Centro uno"}, {screen.CMBStore.Text, screen.CMBKiosco.Text})
@@ -92,7 +87,7 @@ Public Class EncuestaTests
         Dim screen As Verificadores.Frm_Encuesta = Open()
         Add(screen, "¿Borrar?")
 
-        ClickRow(screen, "¿Borrar?")
+        ClickRow(screen.DataGridView1, "¿Borrar?")
         Answering(DialogResult.Yes, Sub() screen.BtDelete.PerformClick())
 
         Assert.Empty(Saved("¿Borrar?"))

@@ -102,6 +102,12 @@ Public MustInherit Class Screens
         control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(control, {e})
     End Sub
 
+    ''' <summary>Clicks the grid row whose second cell holds text.</summary>
+    Protected Shared Sub ClickRow(ByVal grid As DataGridView, ByVal text As String)
+        Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = text)
+        Raise(grid, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(1, row.Index, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+    End Sub
+
     ''' <summary>Runs SQL on its own connection, with values as @p0, @p1 and so on.</summary>
     Protected Shared Function Query(ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
         Dim table As New DataTable

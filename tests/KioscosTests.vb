@@ -24,10 +24,6 @@ Public Class KioscosTests
         Return screen.DataGridView1.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) CStr(r.Cells(1).Value) = code)
     End Function
 
-    Private Shared Sub ClickRow(ByVal screen As Verificadores.Frm_Kioscos, ByVal code As String)
-        Raise(screen.DataGridView1, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(1, Row(screen, code).Index, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
-    End Sub
-
     <Fact>
     Public Sub CreatedKioskShowsInGridAndTable()
         Dim screen As Verificadores.Frm_Kioscos = Open()
@@ -72,7 +68,7 @@ Public Class KioscosTests
         Dim screen As Verificadores.Frm_Kioscos = Open()
         Create(screen, "K-400")
 
-        ClickRow(screen, "K-400")
+        ClickRow(screen.DataGridView1, "K-400")
         Assert.Equal("Kiosco K-400", screen.tbDescrip.Text)
         screen.tbDescrip.Text = "Entrada principal"
         screen.cbSucursal.SelectedItem = "4 ESTE"
@@ -88,7 +84,7 @@ Public Class KioscosTests
         Dim screen As Verificadores.Frm_Kioscos = Open()
         Create(screen, "K-500")
 
-        ClickRow(screen, "K-500")
+        ClickRow(screen.DataGridView1, "K-500")
         Assert.Equal({"¿Desea eliminar este kiosco: K-500?"}, Answering(DialogResult.Yes, Sub() screen.Bt_Eliminar.PerformClick()))
 
         Assert.Equal(0, Query("Select ID From Kioscos Where KioscoID = 'K-500'").Rows.Count)
