@@ -9,7 +9,7 @@ Public Class Frm_Fotos
     End Sub
 
     Private Sub BT_Buscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Buscar.Click
-        Me.FolderBrowserDialog1.ShowDialog()
+        If Me.FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         TxtRuta.Text = Me.FolderBrowserDialog1.SelectedPath.ToString & "\"
         Contar()
     End Sub
@@ -24,10 +24,10 @@ Public Class Frm_Fotos
             Dim Tus_Archivos() As String
             Dim Archivo As String
             ' GetFiles searches only this folder, not subfolders. If it throws on an empty or
-            ' missing path, Cant keeps its previous value.
+            ' missing path, Cant stays 0 and the upload is disabled.
+            Cant = 0
             Tus_Archivos = Directory.GetFiles(TxtRuta.Text, "*.jpg")
 
-            Cant = 0
             LblEstado.Text = "Contando el total de fotos..."
             LblCant.Text = Cant
             ' The loop runs on the UI thread, so Update forces the label to repaint on each file.
@@ -66,13 +66,11 @@ Public Class Frm_Fotos
                 SqlTable1.Locale = System.Globalization.CultureInfo.InvariantCulture
                 ' Fill only runs the UPDATE here. No rows come back, so the table stays empty.
                 SQLAdap.Fill(SqlTable1)
-                ConnSQL.Close()
+                PutFiles.Main()
             Catch ex As Exception
                 MsgBox(ex.ToString)
             Finally
-                ' This runs whether or not the update succeeded, so the upload starts in either
-                ' case.
-                PutFiles.Main()
+                ConnSQL.Close()
             End Try
         ElseIf Quest = vbNo Then
             BT_Subir.Focus()
@@ -98,9 +96,10 @@ Public Class Frm_Fotos
 
             End While
 
-            ConnSQL.Close()
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            ConnSQL.Close()
         End Try
 
     End Sub
@@ -119,13 +118,12 @@ Public Class Frm_Fotos
                 Dim SqlTable1 As New DataTable
                 SqlTable1.Locale = System.Globalization.CultureInfo.InvariantCulture
                 SQLAdap.Fill(SqlTable1)
-                ConnSQL.Close()
+                MsgBox("Actualización Exitosa")
             Catch ex As Exception
                 MsgBox(ex.ToString)
             End Try
         Finally
-            ' This message appears in every case, even after the error box above.
-            MsgBox("Actualización Exitosa")
+            ConnSQL.Close()
         End Try
     End Sub
 

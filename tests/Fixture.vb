@@ -108,6 +108,16 @@ Public MustInherit Class Screens
         Raise(grid, "OnCellMouseUp", New DataGridViewCellMouseEventArgs(1, row.Index, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
     End Sub
 
+    ''' <summary>Runs action with the program's shared connection pointed where no server answers.</summary>
+    Protected Shared Sub Offline(ByVal action As Action)
+        Verificadores.Module_Connect.ConnSQL.ConnectionString = "Data Source=127.0.0.1,1;Connect Timeout=1"
+        Try
+            action()
+        Finally
+            Verificadores.Module_Connect.ConnSQL.ConnectionString = Verificadores.Module_Connect.ConnectionString
+        End Try
+    End Sub
+
     ''' <summary>Runs SQL on its own connection, with values as @p0, @p1 and so on.</summary>
     Protected Shared Function Query(ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
         Dim table As New DataTable

@@ -45,6 +45,19 @@ Public Class FotosTests
     End Sub
 
     <Fact>
+    Public Sub FailedSaveIsNotReportedAsSaved()
+        Dim screen As Verificadores.Frm_Fotos = Open()
+        screen.TxtHeader.Text = "NO SE GUARDA"
+
+        Dim texts As New List(Of String)
+        Offline(Sub() texts = Answering(DialogResult.OK, Sub() screen.BT_Guardar.PerformClick()))
+
+        Assert.Single(texts)
+        Assert.DoesNotContain("Actualización Exitosa", texts)
+        Assert.NotEqual("NO SE GUARDA", CStr(Query("Select Header From Parametros Where IDVerificador = '01'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub CountsOnlyJpgFiles()
         Dim screen As Verificadores.Frm_Fotos = Open()
 
