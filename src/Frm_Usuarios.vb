@@ -15,6 +15,7 @@ Public Class Frm_Usuarios
         DataGridView1.DataSource = BS1
 
         UNew = 0
+        UType = 2
         BT_Crear.Enabled = False
         BT_Elim.Enabled = False
         BT_Guardar.Enabled = False
@@ -59,12 +60,11 @@ Public Class Frm_Usuarios
             TxtUsuario.Text = Trim(DataGridView1.Rows(e.RowIndex).Cells(0).Value)
             TxtFullName.Text = Trim(DataGridView1.Rows(e.RowIndex).Cells(1).Value)
             UType = Trim(DataGridView1.Rows(e.RowIndex).Cells(2).Value)
+            UNew = 1
+            UsType()
 
         Catch ex As Exception
 
-        Finally
-            UNew = 1
-            UsType()
         End Try
 
     End Sub
@@ -76,33 +76,38 @@ Public Class Frm_Usuarios
 
     Private Sub TxtUsuario_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtUsuario.KeyUp
         If TxtUsuario.Text <> "" And e.KeyCode = Keys.Enter Then
-            Dim flag As Boolean
-            flag = False
-            ConnSQL.Open()
-            SQLCmd = New SqlCommand("Select UserName, Nombre, Nivel From Usuarios Where UserName = @UserName", ConnSQL)
-            SQLCmd.Parameters.AddWithValue("@UserName", TxtUsuario.Text)
+            Try
+                Dim flag As Boolean
+                flag = False
+                ConnSQL.Open()
+                SQLCmd = New SqlCommand("Select UserName, Nombre, Nivel From Usuarios Where UserName = @UserName", ConnSQL)
+                SQLCmd.Parameters.AddWithValue("@UserName", TxtUsuario.Text)
 
-            SQLRead = SQLCmd.ExecuteReader()
+                SQLRead = SQLCmd.ExecuteReader()
 
-            While SQLRead.Read()
-                If TxtUsuario.Text = Trim(SQLRead.GetString(0)) Then
-                    UNew = 1
-                    flag = True
-                    TxtFullName.Text = Trim(SQLRead.GetString(1))
-                    UType = Trim(SQLRead.GetValue(2))
-                    UsType()
+                While SQLRead.Read()
+                    If TxtUsuario.Text = Trim(SQLRead.GetString(0)) Then
+                        UNew = 1
+                        flag = True
+                        TxtFullName.Text = Trim(SQLRead.GetString(1))
+                        UType = Trim(SQLRead.GetValue(2))
+                        UsType()
+                    End If
+
+                End While
+
+                SQLRead.Close()
+                If Not flag Then
+                    UNew = 0
+                    UType = 2
+                    TxtFullName.Focus()
                 End If
 
-            End While
-
-            SQLRead.Close()
-            If Not flag Then
-                UNew = 0
-                UType = 2
-                TxtFullName.Focus()
-            End If
-
-            ConnSQL.Close()
+            Catch ex As Exception
+                MsgBox("Error al buscar el usuario, Verifique")
+            Finally
+                ConnSQL.Close()
+            End Try
         End If
 
     End Sub
@@ -250,6 +255,7 @@ Public Class Frm_Usuarios
         Catch ex As Exception
             MsgBox("Error al tratar de crear el usuario, Verifique")
         Finally
+            ConnSQL.Close()
             Actual()
         End Try
     End Sub
@@ -269,6 +275,9 @@ Public Class Frm_Usuarios
                 SQLCmd.Parameters.AddWithValue("@Nombre", TxtFullName.Text)
                 SQLCmd.Parameters.AddWithValue("@Nivel", CStr(UType))
                 SQLCmd.Parameters.AddWithValue("@UserName", TxtUsuario.Text)
+            Else
+                MsgBox("Las claves no coinciden, Verifique")
+                Exit Try
             End If
 
             SQLAdap = New SqlDataAdapter(SQLCmd)
@@ -281,6 +290,7 @@ Public Class Frm_Usuarios
         Catch ex As Exception
             MsgBox("Error al actualizar los datos, Verificar")
         Finally
+            ConnSQL.Close()
             Actual()
         End Try
     End Sub
@@ -304,6 +314,7 @@ Public Class Frm_Usuarios
             Catch ex As Exception
                 MsgBox("Error al tratar de eliminar el usuario, vuelva a intentarlo")
             Finally
+                ConnSQL.Close()
                 Actual()
             End Try
 

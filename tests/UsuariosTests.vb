@@ -64,6 +64,20 @@ Public Class UsuariosTests
     End Sub
 
     <Fact>
+    Public Sub PasswordEditedAfterConfirmingSavesNothing()
+        Dim screen As Verificadores.Frm_Usuarios = Open()
+        Create(screen, "rosa", "clave1")
+
+        Lookup(screen, "rosa")
+        screen.TxtClave.Text = "nueva"
+        screen.TxtClaveR.Text = "nueva"
+        screen.TxtClave.Text = "distinta"
+
+        Assert.Equal({"Las claves no coinciden, Verifique"}, Answering(DialogResult.OK, Sub() screen.BT_Guardar.PerformClick()))
+        Assert.Equal("clave1", CStr(Query("Select Pass From Usuarios Where UserName = 'rosa'").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub DeleteAsksFirst()
         Dim screen As Verificadores.Frm_Usuarios = Open()
         Create(screen, "ana", "clave")
@@ -86,6 +100,15 @@ Public Class UsuariosTests
         Assert.False(screen.RB_Regular.Enabled)
         Answering(DialogResult.OK, Sub() screen.BT_Guardar.PerformClick())
         Assert.Equal("0", CStr(Query("Select Nivel From Usuarios Where UserName = 'admin'").Rows(0)(0)))
+
+        ' A new administrator typed in without the Enter lookup is level 1, never a second level 0.
+        screen.TxtUsuario.Text = "jefa"
+        screen.TxtFullName.Text = "Jefa de tienda"
+        screen.TxtClave.Text = "clave"
+        screen.TxtClaveR.Text = "clave"
+        screen.RB_Admin.Checked = True
+        Answering(DialogResult.OK, Sub() screen.BT_Crear.PerformClick())
+        Assert.Equal("1", CStr(Query("Select Nivel From Usuarios Where UserName = 'jefa'").Rows(0)(0)))
     End Sub
 
 End Class
