@@ -32,10 +32,11 @@ Public Class Frm_Kioscos
                 cbSucursal.Items.Add(Trim(SQLRead.GetValue(0)) & " " & Trim(SQLRead.GetValue(1)))
             Loop
             SQLRead.Close()
-            ConnSQL.Close()
 
         Catch ex As Exception
-
+            MsgBox("Error al cargar las sucursales: " & ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            ConnSQL.Close()
         End Try
 
     End Sub
@@ -118,7 +119,7 @@ Public Class Frm_Kioscos
                 SQLAdap.Fill(DtS)
                 ConnSQL.Close()
             Catch ex As Exception
-
+                MsgBox("Error al crear el kiosco: " & ex.Message, MsgBoxStyle.Exclamation)
             End Try
             DataGridView1.DataSource = BS1
             display1()
@@ -162,7 +163,7 @@ Public Class Frm_Kioscos
                 ConnSQL.Close()
 
             Catch ex As Exception
-
+                MsgBox("Error al actualizar el kiosco: " & ex.Message, MsgBoxStyle.Exclamation)
             End Try
             DataGridView1.DataSource = BS1
             display1()
@@ -191,7 +192,7 @@ Public Class Frm_Kioscos
                     SQLAdap.Fill(DtS)
                     ConnSQL.Close()
                 Catch ex As Exception
-
+                    MsgBox("Error al eliminar el kiosco: " & ex.Message, MsgBoxStyle.Exclamation)
                 End Try
                 DataGridView1.DataSource = BS1
                 display1()
@@ -265,9 +266,14 @@ Public Class Frm_Kioscos
                 Bt_Actualizar.Enabled = False
                 Bt_Eliminar.Enabled = False
             End If
-            ConnSQL.Close()
         Catch ex As Exception
-
+            ' No message here: the box would hand focus back to tbDescrip, whose GotFocus
+            ' validates again. With the code unchecked, no action is offered.
+            Bt_Crear.Enabled = False
+            Bt_Actualizar.Enabled = False
+            Bt_Eliminar.Enabled = False
+        Finally
+            ConnSQL.Close()
         End Try
     End Sub
 

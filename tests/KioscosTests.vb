@@ -91,4 +91,26 @@ Public Class KioscosTests
         Assert.Null(Row(screen, "K-500"))
     End Sub
 
+    <Fact>
+    Public Sub FailedWritesAreReported()
+        Dim screen As Verificadores.Frm_Kioscos = Open()
+        Create(screen, "K-600")
+        Dim texts As New List(Of String)
+
+        ClickRow(screen.DataGridView1, "K-600")
+        screen.tbDescrip.Text = "Otra"
+        Offline(Sub() texts = Answering(DialogResult.OK, Sub() screen.Bt_Actualizar.PerformClick()))
+        Assert.StartsWith("Error al actualizar el kiosco: ", texts(0))
+
+        ClickRow(screen.DataGridView1, "K-600")
+        Offline(Sub() texts = Answering(DialogResult.Yes, Sub() screen.Bt_Eliminar.PerformClick()))
+        Assert.StartsWith("Error al eliminar el kiosco: ", texts(1))
+        Assert.Equal("Kiosco K-600", Query("Select Descrip From Kioscos Where KioscoID = 'K-600'").Rows(0)(0))
+
+        Fill(screen, "4 ESTE", "K-601")
+        screen.tbDescrip.Text = "Kiosco K-601"
+        Offline(Sub() texts = Answering(DialogResult.OK, Sub() screen.Bt_Crear.PerformClick()))
+        Assert.StartsWith("Error al crear el kiosco: ", texts(0))
+    End Sub
+
 End Class
