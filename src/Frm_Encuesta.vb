@@ -114,13 +114,12 @@ Public Class Frm_Encuesta
                 End While
                 SQLRead.Close()
 
-                If CMBStore.Text <> "" Then
+                If bExist Then
                     CBAllStores.Checked = False
                 Else
                     CBAllStores.Checked = True
                 End If
 
-                ConnSQL.Close()
             End If
 
             If sKioscoID = "all" Then
@@ -152,11 +151,12 @@ Public Class Frm_Encuesta
                     CBAllKiosco.Checked = False
                 End If
 
-                ConnSQL.Close()
             End If
 
 
         Catch ex As Exception
+        Finally
+            ConnSQL.Close()
         End Try
     End Sub
 
@@ -189,9 +189,10 @@ Public Class Frm_Encuesta
             End While
             SQLRead.Close()
 
-            ConnSQL.Close()
         Catch ex As Exception
-
+            MsgBox("Error al cargar las tiendas: " & ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            ConnSQL.Close()
         End Try
     End Sub
 
@@ -213,9 +214,10 @@ Public Class Frm_Encuesta
             End While
             SQLRead.Close()
 
-            ConnSQL.Close()
         Catch ex As Exception
-
+            MsgBox("Error al cargar los kioscos: " & ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            ConnSQL.Close()
         End Try
     End Sub
 
@@ -334,6 +336,7 @@ Public Class Frm_Encuesta
             If QuestID = 0 Then
                 BtAdd.Enabled = True
             ElseIf QuestID > 0 Then
+                BtAdd.Enabled = False
                 BtSave.Enabled = True
                 BtDelete.Enabled = True
             End If
@@ -486,8 +489,8 @@ Public Class Frm_Encuesta
     End Sub
 
     Private Sub AddQuest(ByVal StoreID As String, ByVal KioscoID As String, ByVal Question As String, ByVal Button1 As String, ByVal Button2 As String, ByVal Button3 As String, ByVal Button4 As String)
-        ' Any exception ends the method with no message. The success box and the reset are
-        ' skipped, so the entered values stay in the form.
+        ' Any exception shows its message. The success box and the reset are skipped, so the
+        ' entered values stay in the form.
         Try
             If ConnSQL.State = ConnectionState.Closed Then
                 ConnSQL.Open()
@@ -509,14 +512,14 @@ Public Class Frm_Encuesta
             ' Fill runs the INSERT; the table receives no rows and is not read.
             SQLAdap.Fill(tblAddQuest)
 
-            ConnSQL.Close()
-
             MsgBox("Creación exitosa", MsgBoxStyle.OkOnly)
 
             Call DefualtValues()
 
         Catch ex As Exception
-
+            MsgBox("Error al crear la pregunta: " & ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            ConnSQL.Close()
         End Try
     End Sub
 
@@ -542,14 +545,14 @@ Public Class Frm_Encuesta
             tblSaveQuest.Locale = System.Globalization.CultureInfo.InvariantCulture
             SQLAdap.Fill(tblSaveQuest)
 
-            ConnSQL.Close()
-
             MsgBox("Actualización exitosa", MsgBoxStyle.OkOnly)
 
             Call DefualtValues()
 
         Catch ex As Exception
-
+            MsgBox("Error al actualizar la pregunta: " & ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            ConnSQL.Close()
         End Try
     End Sub
 
@@ -568,14 +571,14 @@ Public Class Frm_Encuesta
             tblDelQuest.Locale = System.Globalization.CultureInfo.InvariantCulture
             SQLAdap.Fill(tblDelQuest)
 
-            ConnSQL.Close()
-
             MsgBox("Eliminación exitosa", MsgBoxStyle.OkOnly)
 
             Call DefualtValues()
 
         Catch ex As Exception
-
+            MsgBox("Error al eliminar la pregunta: " & ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            ConnSQL.Close()
         End Try
     End Sub
 End Class
