@@ -89,10 +89,11 @@ Public Class Frm_Reportes
 
             End While
             SQLRead.Close()
-            ConnSQL.Close()
 
         Catch ex As Exception
-
+            MsgBox("Error al cargar las tiendas: " & ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            ConnSQL.Close()
         End Try
 
     End Sub
@@ -111,10 +112,11 @@ Public Class Frm_Reportes
 
             End While
             SQLRead.Close()
-            ConnSQL.Close()
 
         Catch ex As Exception
-
+            MsgBox("Error al cargar los kioscos: " & ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            ConnSQL.Close()
         End Try
     End Sub
     Private Sub buscarKioscosCust(ByVal store As String)
@@ -138,10 +140,11 @@ Public Class Frm_Reportes
 
             End While
             SQLRead.Close()
-            ConnSQL.Close()
 
         Catch ex As Exception
-
+            MsgBox("Error al cargar los kioscos: " & ex.Message, MsgBoxStyle.Exclamation)
+        Finally
+            ConnSQL.Close()
         End Try
     End Sub
 
