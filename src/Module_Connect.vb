@@ -22,4 +22,11 @@ Module Module_Connect
     Public SQLAdap As New System.Data.SqlClient.SqlDataAdapter
     Public SQLCmd As New System.Data.SqlClient.SqlCommand
 
+    ''' <summary>
+    ''' Runs after the fields above are set: both lines are read, so the file is released.
+    ''' </summary>
+    Sub New()
+        ConnectFile.Close()
+    End Sub
+
 End Module
