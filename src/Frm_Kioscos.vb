@@ -120,6 +120,9 @@ Public Class Frm_Kioscos
                 ConnSQL.Close()
             Catch ex As Exception
                 MsgBox("Error al crear el kiosco: " & ex.Message, MsgBoxStyle.Exclamation)
+                ' The entered values stay in the form, so the user can try again.
+                ConnSQL.Close()
+                Exit Sub
             End Try
             DataGridView1.DataSource = BS1
             display1()
@@ -164,6 +167,9 @@ Public Class Frm_Kioscos
 
             Catch ex As Exception
                 MsgBox("Error al actualizar el kiosco: " & ex.Message, MsgBoxStyle.Exclamation)
+                ' The entered values stay in the form, so the user can try again.
+                ConnSQL.Close()
+                Exit Sub
             End Try
             DataGridView1.DataSource = BS1
             display1()

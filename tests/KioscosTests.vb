@@ -100,7 +100,8 @@ Public Class KioscosTests
         ClickRow(screen.DataGridView1, "K-600")
         screen.tbDescrip.Text = "Otra"
         Offline(Sub() texts = Answering(DialogResult.OK, Sub() screen.Bt_Actualizar.PerformClick()))
-        Assert.StartsWith("Error al actualizar el kiosco: ", texts(0))
+        Assert.StartsWith("Error al actualizar el kiosco: ", Assert.Single(texts))
+        Assert.Equal("Otra", screen.tbDescrip.Text)
 
         ClickRow(screen.DataGridView1, "K-600")
         Offline(Sub() texts = Answering(DialogResult.Yes, Sub() screen.Bt_Eliminar.PerformClick()))
@@ -110,7 +111,8 @@ Public Class KioscosTests
         Fill(screen, "4 ESTE", "K-601")
         screen.tbDescrip.Text = "Kiosco K-601"
         Offline(Sub() texts = Answering(DialogResult.OK, Sub() screen.Bt_Crear.PerformClick()))
-        Assert.StartsWith("Error al crear el kiosco: ", texts(0))
+        Assert.StartsWith("Error al crear el kiosco: ", Assert.Single(texts))
+        Assert.Equal("K-601", screen.tbKioscoID.Text)
     End Sub
 
 End Class
