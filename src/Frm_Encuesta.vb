@@ -474,9 +474,8 @@ Public Class Frm_Encuesta
             MsgBox("Debe escojer la pregunta que desea eliminar", MsgBoxStyle.Exclamation)
         Else
             iQuest = MsgBox("¿Desea eliminar esta pregunta?", MsgBoxStyle.YesNo)
-            ' 6 is the value of MsgBoxResult.Yes. Any other answer resets the form and drops the
-            ' selection.
-            If iQuest = 6 Then
+            ' Any answer but Yes resets the form and drops the selection.
+            If iQuest = MsgBoxResult.Yes Then
                 Call DelQuest(QuestID)
             Else
                 Call DefualtValues()

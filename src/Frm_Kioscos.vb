@@ -181,8 +181,7 @@ Public Class Frm_Kioscos
     Private Sub Bt_Eliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bt_Eliminar.Click
         If KioscoID <> "" Then
             Quest = MsgBox("¿Desea eliminar este kiosco: " & tbKioscoID.Text & "?", MsgBoxStyle.YesNo)
-            ' 6 is the value of MsgBoxResult.Yes, so only a Yes answer deletes.
-            If Quest = 6 Then
+            If Quest = MsgBoxResult.Yes Then
 
                 Dim aSplit As String() = Split(cbSucursal.Text, " ")
                 Dim iStoreID As String = aSplit(0)

@@ -297,7 +297,7 @@ Public Class Frm_Usuarios
 
     Private Sub BT_Elim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Elim.Click
         Quest = MsgBox("¿Esta seguro de eliminar este usuario: " + TxtUsuario.Text + " ?", MsgBoxStyle.YesNo)
-        If Quest = 6 Then
+        If Quest = MsgBoxResult.Yes Then
 
             Try
                 ConnSQL.Open()
@@ -319,7 +319,7 @@ Public Class Frm_Usuarios
             End Try
 
 
-        ElseIf Quest = 7 Then
+        ElseIf Quest = MsgBoxResult.No Then
             TxtUsuario.Focus()
 
         End If
