@@ -21,7 +21,7 @@ Public Class Frm_Encuesta
         CBAllStores.Checked = True
         CBAllKiosco.Checked = True
         Call buscarStores()
-        Call DefualtValues()
+        Call DefaultValues()
 
     End Sub
 
@@ -303,7 +303,7 @@ Public Class Frm_Encuesta
     ''' Blanking TBQuestion first makes validateBefore disable all three buttons, and they stay off
     ''' until a question is typed. QuestID is reset last, so typing afterwards enables Add only.
     ''' </summary>
-    Private Sub DefualtValues()
+    Private Sub DefaultValues()
 
         ' display1 and rebinding reload the grid so it shows the insert, update or delete just
         ' made. The bind comes after the fill: Mono's grid makes its columns only when bound.
@@ -458,7 +458,7 @@ Public Class Frm_Encuesta
     End Sub
 
     Private Sub BTReset_Click(sender As System.Object, e As System.EventArgs) Handles BTReset.Click
-        Call DefualtValues()
+        Call DefaultValues()
     End Sub
 
     Private Sub BtAdd_Click(sender As System.Object, e As System.EventArgs) Handles BtAdd.Click
@@ -478,7 +478,7 @@ Public Class Frm_Encuesta
             If iQuest = MsgBoxResult.Yes Then
                 Call DelQuest(QuestID)
             Else
-                Call DefualtValues()
+                Call DefaultValues()
             End If
         End If
     End Sub
@@ -513,7 +513,7 @@ Public Class Frm_Encuesta
 
             MsgBox("Creación exitosa", MsgBoxStyle.OkOnly)
 
-            Call DefualtValues()
+            Call DefaultValues()
 
         Catch ex As Exception
             MsgBox("Error al crear la pregunta: " & ex.Message, MsgBoxStyle.Exclamation)
@@ -546,7 +546,7 @@ Public Class Frm_Encuesta
 
             MsgBox("Actualización exitosa", MsgBoxStyle.OkOnly)
 
-            Call DefualtValues()
+            Call DefaultValues()
 
         Catch ex As Exception
             MsgBox("Error al actualizar la pregunta: " & ex.Message, MsgBoxStyle.Exclamation)
@@ -572,7 +572,7 @@ Public Class Frm_Encuesta
 
             MsgBox("Eliminación exitosa", MsgBoxStyle.OkOnly)
 
-            Call DefualtValues()
+            Call DefaultValues()
 
         Catch ex As Exception
             MsgBox("Error al eliminar la pregunta: " & ex.Message, MsgBoxStyle.Exclamation)
