@@ -6,7 +6,7 @@ Imports System.Linq
 Public Class Frm_Usuarios
     Dim UType, Quest, UNew As Integer
 
-    Private Sub Frm_Admin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_Usuarios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Actual()
     End Sub
     Private Sub Actual()
