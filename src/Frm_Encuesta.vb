@@ -54,7 +54,7 @@ Public Class Frm_Encuesta
             BS1.DataSource = tbl
 
         Catch ex As Exception
-            MessageBox.Show("Display1:" & ex.Message.ToString)
+            MessageBox.Show("Display1:" & ex.Message)
         Finally
             ' The shared connection is closed after each use, and every method reopens it only if
             ' it is closed.

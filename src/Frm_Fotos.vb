@@ -10,7 +10,7 @@ Public Class Frm_Fotos
 
     Private Sub BT_Buscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Buscar.Click
         If Me.FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-        TxtRuta.Text = Me.FolderBrowserDialog1.SelectedPath.ToString & "\"
+        TxtRuta.Text = Me.FolderBrowserDialog1.SelectedPath & "\"
         Contar()
     End Sub
 

@@ -73,7 +73,7 @@ Public Class Frm_Kioscos
             BS1.DataSource = DtS
 
         Catch ex As Exception
-            MessageBox.Show("Display1:" & ex.Message.ToString)
+            MessageBox.Show("Display1:" & ex.Message)
         Finally
             ConnSQL.Close()
         End Try

@@ -41,7 +41,7 @@ Public Class Frm_Reportes
             BS1.DataSource = SDtSet
 
         Catch ex As Exception
-            MessageBox.Show("Display1:" & ex.Message.ToString)
+            MessageBox.Show("Display1:" & ex.Message)
         Finally
             ' Runs on success and on error, so the shared connection is closed either way.
             ConnSQL.Close()
