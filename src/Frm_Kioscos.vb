@@ -183,9 +183,6 @@ Public Class Frm_Kioscos
             Quest = MsgBox("¿Desea eliminar este kiosco: " & tbKioscoID.Text & "?", MsgBoxStyle.YesNo)
             If Quest = MsgBoxResult.Yes Then
 
-                Dim aSplit As String() = Split(cbSucursal.Text, " ")
-                Dim iStoreID As String = aSplit(0)
-
                 Try
                     If ConnSQL.State = ConnectionState.Closed Then ConnSQL.Open()
                     SQLCmd = New SqlCommand("Delete From Kioscos where ID = @ID", ConnSQL)
