@@ -60,7 +60,7 @@ Public Class Frm_Kioscos
         Try
             If ConnSQL.State = ConnectionState.Closed Then ConnSQL.Open()
             SQLAdap = New SqlClient.SqlDataAdapter("Select ID, KioscoID, Descrip, StoreID, DateRecord From Verifica.dbo.Kioscos Order By ID", ConnSQL)
-            Dim Sdt As New SqlClient.SqlCommandBuilder(SQLAdap)
+            Dim SQLBuild As New SqlClient.SqlCommandBuilder(SQLAdap)
             Dim DtS As New DataTable
             DtS.Locale() = System.Globalization.CultureInfo.InvariantCulture
             SQLAdap.Fill(DtS)
@@ -112,7 +112,7 @@ Public Class Frm_Kioscos
                 SQLCmd.Parameters.AddWithValue("@StoreID", iStoreID)
                 SQLCmd.Parameters.AddWithValue("@Descrip", tbDescrip.Text)
                 SQLAdap = New SqlClient.SqlDataAdapter(SQLCmd)
-                Dim Sdt As New SqlClient.SqlCommandBuilder(SQLAdap)
+                Dim SQLBuild As New SqlClient.SqlCommandBuilder(SQLAdap)
                 Dim DtS As New DataTable
                 DtS.Locale() = System.Globalization.CultureInfo.InvariantCulture
                 ' Fill executes the statement; the table receives no rows.
@@ -159,7 +159,7 @@ Public Class Frm_Kioscos
                 SQLCmd.Parameters.AddWithValue("@Descrip", tbDescrip.Text)
                 SQLCmd.Parameters.AddWithValue("@ID", KioscoID)
                 SQLAdap = New SqlClient.SqlDataAdapter(SQLCmd)
-                Dim Sdt As New SqlClient.SqlCommandBuilder(SQLAdap)
+                Dim SQLBuild As New SqlClient.SqlCommandBuilder(SQLAdap)
                 Dim DtS As New DataTable
                 DtS.Locale() = System.Globalization.CultureInfo.InvariantCulture
                 SQLAdap.Fill(DtS)
@@ -188,7 +188,7 @@ Public Class Frm_Kioscos
                     SQLCmd = New SqlCommand("Delete From Kioscos where ID = @ID", ConnSQL)
                     SQLCmd.Parameters.AddWithValue("@ID", KioscoID)
                     SQLAdap = New SqlClient.SqlDataAdapter(SQLCmd)
-                    Dim Sdt As New SqlClient.SqlCommandBuilder(SQLAdap)
+                    Dim SQLBuild As New SqlClient.SqlCommandBuilder(SQLAdap)
                     Dim DtS As New DataTable
                     DtS.Locale() = System.Globalization.CultureInfo.InvariantCulture
                     SQLAdap.Fill(DtS)

@@ -23,22 +23,22 @@ Public Class Frm_Reportes
             Dim ScmdBuilder As SqlClient.SqlCommandBuilder = _
             New SqlClient.SqlCommandBuilder(SQLAdap)
 
-            Dim SDtSet As New DataTable
-            SDtSet.Locale = System.Globalization.CultureInfo.InvariantCulture
+            Dim tbl As New DataTable
+            tbl.Locale = System.Globalization.CultureInfo.InvariantCulture
 
-            SQLAdap.Fill(SDtSet)
+            SQLAdap.Fill(tbl)
             ' These nine indexes match the nine columns in the select, so the grid cannot edit any
             ' of them.
-            SDtSet.Columns(0).ReadOnly = True
-            SDtSet.Columns(1).ReadOnly = True
-            SDtSet.Columns(2).ReadOnly = True
-            SDtSet.Columns(3).ReadOnly = True
-            SDtSet.Columns(4).ReadOnly = True
-            SDtSet.Columns(5).ReadOnly = True
-            SDtSet.Columns(6).ReadOnly = True
-            SDtSet.Columns(7).ReadOnly = True
-            SDtSet.Columns(8).ReadOnly = True
-            BS1.DataSource = SDtSet
+            tbl.Columns(0).ReadOnly = True
+            tbl.Columns(1).ReadOnly = True
+            tbl.Columns(2).ReadOnly = True
+            tbl.Columns(3).ReadOnly = True
+            tbl.Columns(4).ReadOnly = True
+            tbl.Columns(5).ReadOnly = True
+            tbl.Columns(6).ReadOnly = True
+            tbl.Columns(7).ReadOnly = True
+            tbl.Columns(8).ReadOnly = True
+            BS1.DataSource = tbl
 
         Catch ex As Exception
             MessageBox.Show("Display1:" & ex.Message)
